@@ -190,7 +190,7 @@ Module ComModule
                     Next
                 Else
                     strOUTPUT = astrText(0) & "," & astrText(1) & "," & astrText(2) & "," & _
-                                                 IniFileIO.gblAppIniPath & "\Picture\" & astrText(3)
+                                                 IO.Path.Combine(IniFileIO.gblAppIniPath, "Picture", astrText(3))
                 End If
                 objWriter.WriteLine(strOUTPUT)
 

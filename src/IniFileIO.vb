@@ -154,6 +154,11 @@ Module IniFileIO
 #End Region
 
 #Region "設定用INIファイル内容"
+    ''メッセージ表示区分
+    Public Enum TYPE_NUM_SHOW
+        ShowMesOn = 1
+    End Enum
+
     ''' <summary>
     ''' init must run before reading, so that fields absent from the file fall back to ShowMesOn and
     ''' an empty password.

@@ -224,7 +224,7 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '初期処理
 
-        gblAppIniPath = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\KidsRegister\"
+        gblAppIniPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "KidsRegister") & Path.DirectorySeparatorChar
         ' Only when the folder is missing is the data file copied and the master rebuilt. If the
         ' folder already exists, nothing is copied.
         If Directory.Exists(gblAppIniPath) = False Then
@@ -279,47 +279,47 @@ Public Class frmMain
         ' SendKeys delivers keys to whichever control has focus, so txtEnter must keep it. Every
         ' Disp routine ends with txtEnter.Select(), and Activated selects it again after a dialog
         ' closes.
-        SendKeys.Send("{0}")
+        SendKeys.Send("0")
     End Sub
 
     Private Sub btn01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn01.Click
-        SendKeys.Send("{1}")
+        SendKeys.Send("1")
     End Sub
 
     Private Sub btn02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn02.Click
-        SendKeys.Send("{2}")
+        SendKeys.Send("2")
     End Sub
 
     Private Sub btn03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn03.Click
-        SendKeys.Send("{3}")
+        SendKeys.Send("3")
     End Sub
 
     Private Sub btn04_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn04.Click
-        SendKeys.Send("{4}")
+        SendKeys.Send("4")
     End Sub
 
     Private Sub btn05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn05.Click
-        SendKeys.Send("{5}")
+        SendKeys.Send("5")
     End Sub
 
     Private Sub btn06_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn06.Click
-        SendKeys.Send("{6}")
+        SendKeys.Send("6")
     End Sub
 
     Private Sub btn07_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn07.Click
-        SendKeys.Send("{7}")
+        SendKeys.Send("7")
     End Sub
 
     Private Sub btn08_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn08.Click
-        SendKeys.Send("{8}")
+        SendKeys.Send("8")
     End Sub
 
     Private Sub btn09_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn09.Click
-        SendKeys.Send("{9}")
+        SendKeys.Send("9")
     End Sub
 
     Private Sub btnDot_Click(sender As Object, e As EventArgs) Handles btnDot.Click
-        SendKeys.Send("{.}")
+        SendKeys.Send(".")
     End Sub
 
     Private Sub btnEnter_Click(sender As Object, e As EventArgs) Handles btnEnter.Click
