@@ -39,9 +39,9 @@ Friend Module Ui
     End Sub
 
     Private Sub Tick(sender As Object, e As EventArgs)
-        showing.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso showing.Add(f) Then
+                AddHandler f.FormClosed, Sub() showing.Remove(f)
                 Dim msg = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 If TypeOf f Is frmMessage Then
                     Seen.Add(CType(f, frmMessage).lblMessage.Text)
@@ -49,12 +49,18 @@ Friend Module Ui
                     Seen.Add(If(msg Is Nothing, f.Name, CStr(msg.GetValue(f))))
                 End If
                 Dim act As Action(Of Form) = Nothing
-                Try
-                    If answers.TryGetValue(f.GetType(), act) Then act(f) Else f.Close()
-                Catch ex As Exception
-                    failure = If(failure, ex)
-                    f.Close()
-                End Try
+                ' A busy timer does not tick again, so a new one answers the dialogs that this
+                ' answer opens.
+                Using inner As New Timer With {.Interval = 30}
+                    AddHandler inner.Tick, AddressOf Tick
+                    inner.Start()
+                    Try
+                        If answers.TryGetValue(f.GetType(), act) Then act(f) Else f.Close()
+                    Catch ex As Exception
+                        failure = If(failure, ex)
+                        f.Close()
+                    End Try
+                End Using
             End If
         Next
     End Sub
