@@ -23,6 +23,7 @@ Public Class StartTests
         Assert.Equal("4901234567894,りんご,120," & apple, lines(0))
         Assert.Equal("4909876543210,ぎゅうにゅう,150", lines(2))
         Assert.True(File.Exists(apple))
+        Directory.Delete(home, True)
     End Sub
 
     <Fact>

@@ -14,7 +14,8 @@ Friend Module Ui
     ''' <summary>What each dialog said: frmMessage's and MessageBox's text, else the form's name.</summary>
     Public ReadOnly Seen As New List(Of String)
     Private ReadOnly answers As New Dictionary(Of Type, Action(Of Form))
-    Private ReadOnly showing As New HashSet(Of Form)
+    Private ReadOnly showing As New Dictionary(Of Form, Date)
+    Private ReadOnly shown As New List(Of Form)
     Private failure As Exception
 
     Public Sub Answer(Of T As Form)(act As Action(Of T))
@@ -24,43 +25,70 @@ Friend Module Ui
     Public Sub Run(act As Action)
         failure = Nothing
         Seen.Clear()
-        Using tmr As New Timer With {.Interval = 30}
-            AddHandler tmr.Tick, AddressOf Tick
-            tmr.Start()
+        ' A thread of its own posts Tick to this thread, where whichever message loop is running,
+        ' a dialog's own among them, carries it out.
+        Using pump As New Control()
+            pump.CreateControl()
+            Dim running = True
+            Dim poll As New Threading.Thread(Sub()
+                                                 While running
+                                                     Threading.Thread.Sleep(30)
+                                                     pump.BeginInvoke(New MethodInvoker(AddressOf Tick))
+                                                 End While
+                                             End Sub) With {.IsBackground = True}
+            poll.Start()
             act()
             For i = 1 To 20
                 Application.DoEvents()
                 Threading.Thread.Sleep(10)
             Next
-            tmr.Stop()
+            running = False
+            poll.Join()
+            Application.DoEvents()
         End Using
+        ' Dialogs left undisposed crash Mono's finalizer at exit; the program's My.Forms makes
+        ' a new one when it is next shown.
+        For Each f In shown
+            f.Dispose()
+        Next
+        shown.Clear()
+        showing.Clear()
         answers.Clear()
         If failure IsNot Nothing Then Throw New Exception("a dialog's answer failed", failure)
     End Sub
 
-    Private Sub Tick(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' A dialog is noted when first seen and answered, or closed, a little later: Mono's
+    ''' ShowDialog pumps messages before its modal loop starts, and a close that comes then is
+    ''' lost. So a dialog without an answer is closed again at each tick while it stays.
+    ''' </summary>
+    Private Sub Tick()
+        Dim shownRaised = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.Visible AndAlso showing.Add(f) Then
+            If Not (f.Modal AndAlso f.Visible AndAlso CBool(shownRaised.GetValue(f))) Then Continue For
+            Dim act As Action(Of Form) = Nothing
+            Dim answered = answers.TryGetValue(f.GetType(), act)
+            Dim since As Date
+            If Not showing.TryGetValue(f, since) Then
+                showing(f) = Date.Now
                 AddHandler f.FormClosed, Sub() showing.Remove(f)
+                shown.Add(f)
                 Dim msg = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 If TypeOf f Is frmMessage Then
                     Seen.Add(CType(f, frmMessage).lblMessage.Text)
                 Else
                     Seen.Add(If(msg Is Nothing, f.Name, CStr(msg.GetValue(f))))
                 End If
-                Dim act As Action(Of Form) = Nothing
-                ' A busy timer does not tick again, so a new one answers the dialogs that this
-                ' answer opens.
-                Using inner As New Timer With {.Interval = 30}
-                    AddHandler inner.Tick, AddressOf Tick
-                    inner.Start()
-                    Try
-                        If answers.TryGetValue(f.GetType(), act) Then act(f) Else f.Close()
-                    Catch ex As Exception
-                        failure = If(failure, ex)
-                        f.Close()
-                    End Try
-                End Using
+            ElseIf since = Date.MaxValue Then
+                If Not answered Then f.Close()
+            ElseIf (Date.Now - since).TotalMilliseconds > 100 Then
+                showing(f) = Date.MaxValue
+                Try
+                    If answered Then act(f) Else f.Close()
+                Catch ex As Exception
+                    failure = If(failure, ex)
+                    f.Close()
+                End Try
             End If
         Next
     End Sub
