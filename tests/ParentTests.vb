@@ -3,17 +3,7 @@ Imports System.IO
 Public Class ParentTests
     <Fact>
     Public Sub NoticeStaysUntilItsBoxIsTickedThenTheNextStartSkipsIt()
-        If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
-        Answer(Of frmAlarm)(Sub(a)
-                                a.chkMessage.Checked = False
-                                Click(a.btnOK)
-                            End Sub)
-        Answer(Of frmPassword)(Sub(p)
-                                   p.txtNewPassword.Text = PASS
-                                   p.txtConfirmPassword.Text = PASS
-                                   Click(p.btnOK)
-                               End Sub)
-        Open().Dispose()
+        StartRegister(tick:=False).Dispose()
         Assert.Equal({"frmAlarm", "frmPassword"}, Seen)
         Answer(Of frmAlarm)(Sub(a)
                                 a.chkMessage.Checked = True

@@ -106,11 +106,11 @@ Friend Module Ui
             End Sub)
     End Sub
 
-    ''' <summary>A first start: no data folder, the notice ticked away and PASS registered.</summary>
-    Public Function StartRegister() As frmMain
+    ''' <summary>A first start: no data folder, the notice's OK (box ticked or not) and PASS registered.</summary>
+    Public Function StartRegister(Optional tick As Boolean = True) As frmMain
         If Directory.Exists(DataFolder) Then Directory.Delete(DataFolder, True)
         Answer(Of frmAlarm)(Sub(a)
-                                a.chkMessage.Checked = True
+                                a.chkMessage.Checked = tick
                                 Click(a.btnOK)
                             End Sub)
         Answer(Of frmPassword)(Sub(p)
