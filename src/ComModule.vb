@@ -176,6 +176,8 @@ Module ComModule
                 Try
                     astrText = objReader.ReadFields()
                 Catch ex
+                    ' A line that cannot be read is written back as it stands, so it is not lost.
+                    objWriter.WriteLine(objReader.ErrorLine)
                     Continue While
                 End Try
 
@@ -186,11 +188,11 @@ Module ComModule
                         If iInt > 0 Then
                             strOUTPUT &= ","
                         End If
-                        strOUTPUT &= astrText(iInt)
+                        strOUTPUT &= QuoteField(astrText(iInt))
                     Next
                 Else
-                    strOUTPUT = astrText(0) & "," & astrText(1) & "," & astrText(2) & "," & _
-                                                 IO.Path.Combine(IniFileIO.gblAppIniPath, "Picture", astrText(3))
+                    strOUTPUT = astrText(0) & "," & QuoteField(astrText(1)) & "," & astrText(2) & "," & _
+                                                 QuoteField(IO.Path.Combine(IniFileIO.gblAppIniPath, "Picture", astrText(3)))
                 End If
                 objWriter.WriteLine(strOUTPUT)
 
@@ -211,5 +213,16 @@ Module ComModule
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' A master field that holds a comma or a double quote is written in quotes, its quotes
+    ''' doubled, so that TextFieldParser reads it back as one field.
+    ''' </summary>
+    Public Function QuoteField(ByVal strField As String) As String
+        If strField.Contains(",") OrElse strField.Contains("""") Then
+            Return """" & strField.Replace("""", """""") & """"
+        End If
+        Return strField
+    End Function
 
 End Module

@@ -193,11 +193,16 @@ Public Class frmEdit
             frmMaster.dgvMaster.CurrentRow.Cells(0).Value = pStrPartsNo
             frmMaster.dgvMaster.CurrentRow.Cells(1).Value = pStrPartsName
             frmMaster.dgvMaster.CurrentRow.Cells(2).Value = pStrPrice
+            ' The old grid bitmap keeps its file open until it is disposed.
+            Dim oldImage As Image = TryCast(frmMaster.dgvMaster.CurrentRow.Cells(3).Value, Image)
             If Not String.IsNullOrEmpty(pStrPicture) Then
                 frmMaster.dgvMaster.CurrentRow.Cells(3).Value = Nothing
                 frmMaster.dgvMaster.CurrentRow.Cells(3).Value = New Bitmap(pStrPicture)
             Else
                 frmMaster.dgvMaster.CurrentRow.Cells(3).Value = Nothing
+            End If
+            If Not oldImage Is Nothing Then
+                oldImage.Dispose()
             End If
             frmMaster.dgvMaster.CurrentRow.Cells(4).Value = pStrPicture
         End If
@@ -212,6 +217,16 @@ Public Class frmEdit
         picParts.AllowDrop = True
         ' The form always starts at the barcode step.
         EditModeBarcode()
+    End Sub
+
+    ''' <summary>
+    ''' 編集画面終了：表示中の画像とそのファイルを解放する
+    ''' </summary>
+    Private Sub frmEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Not picParts.Image Is Nothing Then
+            picParts.Image.Dispose()
+            picParts.Image = Nothing
+        End If
     End Sub
 
     ''' <summary>

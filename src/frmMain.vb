@@ -98,6 +98,9 @@ Public Class frmMain
 
                 If String.IsNullOrEmpty(strPartsImg) = False Then
                     If System.IO.File.Exists(strPartsImg) Then
+                        If picParts.Image Is Nothing = False Then
+                            picParts.Image.Dispose()
+                        End If
                         picParts.Image = System.Drawing.Image.FromFile(strPartsImg)
                     Else
                         If picParts.Image Is Nothing = False Then

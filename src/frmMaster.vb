@@ -5,6 +5,8 @@ Imports System.IO
 ''' order; frmEdit adds and changes its rows, and closing writes them back to the master file.
 ''' </summary>
 Public Class frmMaster
+    ' Master lines that cannot be read, written back unchanged on close.
+    Private pLstErrorLines As New List(Of String)
 
     ''' <summary>
     ''' 画面読込時処理
@@ -15,7 +17,14 @@ Public Class frmMaster
         Dim astrText() As String
         Dim iRow As Integer
 
+        ' The bitmaps of the last load keep their files open until they are disposed.
+        For Each row As DataGridViewRow In dgvMaster.Rows
+            If TypeOf row.Cells(3).Value Is Image Then
+                CType(row.Cells(3).Value, Image).Dispose()
+            End If
+        Next
         dgvMaster.Rows.Clear()
+        pLstErrorLines.Clear()
         If Not File.Exists(strAllFilePath) Then
             Return
         End If
@@ -28,6 +37,7 @@ Public Class frmMaster
             Try
                 astrText = objReader.ReadFields()
             Catch ex As FileIO.MalformedLineException
+                pLstErrorLines.Add(objReader.ErrorLine)
                 Continue While
             End Try
             ' Lines with fewer than three fields are skipped, as GetPartsInfo skips them.
@@ -76,11 +86,14 @@ Public Class frmMaster
 
         Using objWriter As New StreamWriter(IniFileIO.gblAppIniPath & MSTFILE_NAME, False, System.Text.Encoding.GetEncoding("shift_jis"))
             For Each row As DataGridViewRow In dgvMaster.Rows
-                strOUTPUT = row.Cells(0).FormattedValue & "," & row.Cells(1).FormattedValue & "," & row.Cells(2).FormattedValue
+                strOUTPUT = row.Cells(0).FormattedValue & "," & QuoteField(row.Cells(1).FormattedValue) & "," & row.Cells(2).FormattedValue
                 If Not String.IsNullOrEmpty(row.Cells(4).FormattedValue) Then
-                    strOUTPUT &= "," & row.Cells(4).FormattedValue
+                    strOUTPUT &= "," & QuoteField(row.Cells(4).FormattedValue)
                 End If
                 objWriter.WriteLine(strOUTPUT)
+            Next
+            For Each strLine As String In pLstErrorLines
+                objWriter.WriteLine(strLine)
             Next
         End Using
         Me.Close()
