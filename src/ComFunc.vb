@@ -532,17 +532,17 @@ Module ComFunc
 
     End Sub
 
-    Public Function GetLinesOfTextFile(ByVal nFilePath As String) As Integer
+    Public Function GetLinesOfTextFile(ByVal strFilePath As String) As Integer
 
         Dim nLinesOfFile As Integer
-        Dim yStreamReader As StreamReader
+        Dim objReader As StreamReader
 
-        yStreamReader = New StreamReader(nFilePath)
-        Do While yStreamReader.Peek >= 0    'Peekメソッドは流れの終わりを知らせる
-            yStreamReader.ReadLine()    'いまの行をスキップする
+        objReader = New StreamReader(strFilePath)
+        Do While objReader.Peek >= 0    'Peekメソッドはストリームの終わりを知らせる
+            objReader.ReadLine()    'いまの行をスキップする
             nLinesOfFile += 1
         Loop
-        yStreamReader.Close()
+        objReader.Close()
 
         Return nLinesOfFile
 
@@ -552,7 +552,7 @@ Module ComFunc
 
         Dim sourceFileName As String
         Dim destFileName As String
-        Dim strDirectries() As String
+        Dim strDirectories() As String
         Dim strFiles() As String
 
         If System.IO.Directory.Exists(destDirName) = False Then
@@ -568,8 +568,8 @@ Module ComFunc
             destFileName = destDirName & System.IO.Path.GetFileName(sourceFileName)
             System.IO.File.Copy(sourceFileName, destFileName, True)
         Next
-        strDirectries = System.IO.Directory.GetDirectories(sourceDirName)
-        For Each sourceFileName In strDirectries
+        strDirectories = System.IO.Directory.GetDirectories(sourceDirName)
+        For Each sourceFileName In strDirectories
             destFileName = destDirName & System.IO.Path.GetFileName(sourceFileName)
             CopyDirectory(sourceFileName, destFileName)
         Next

@@ -23,7 +23,7 @@ Module ComModule
 
     'パスワードモード
     Public Const PW_INPUT As Integer = 0
-    Public Const PW_CAHNGE As Integer = 1
+    Public Const PW_CHANGE As Integer = 1
     Public Const PW_NEWENT As Integer = 2
 
     Public PlayMode As ePlayMode

@@ -98,20 +98,20 @@ Module IniFileIO
     Public Function ReadIniFile() As Boolean
         ' The file name is appended directly to gblAppIniPath, so that path must end with a
         ' directory separator.
-        Dim srtIniPath As String = gblAppIniPath & INIFILE_NAME
+        Dim strIniPath As String = gblAppIniPath & INIFILE_NAME
         Dim strBuff As String
 
         '変数初期化
         gblTypSetting.init()
 
         ' A non-numeric SHOWMES value makes CInt throw. The method then returns False, with
-        ' SetPassword still "" and SHowMes at its init default.
+        ' SetPassword still "" and ShowMes at its init default.
         Try
             ''メッセージ表示区分
-            gblTypSetting.SHowMes = CInt(GetINIValue(INI_KEY_SHOWMES, INI_SECTION_SETTING, srtIniPath, TYPE_NUM_SHOW.ShowMesOn))
+            gblTypSetting.ShowMes = CInt(GetINIValue(INI_KEY_SHOWMES, INI_SECTION_SETTING, strIniPath, TYPE_NUM_SHOW.ShowMesOn))
 
             ''ユーザー任意パスワード
-            strBuff = GetINIValue(INI_KEY_PASSWORD, INI_SECTION_SETTING, srtIniPath)
+            strBuff = GetINIValue(INI_KEY_PASSWORD, INI_SECTION_SETTING, strIniPath)
             ' A missing or empty key leaves SetPassword as "", which the form treats as no
             ' password registered.
             If Not String.IsNullOrEmpty(strBuff) Then
@@ -130,18 +130,18 @@ Module IniFileIO
 
 #Region "iniファイルを書き込み"
     Public Function WriteIniFile() As Boolean
-        Dim srtIniPath As String = gblAppIniPath & INIFILE_NAME
+        Dim strIniPath As String = gblAppIniPath & INIFILE_NAME
 
         ' SHOWMES is always written, even when no password exists.
         Try
             ''メッセージ表示区分
-            Call SetINIValue(gblTypSetting.SHowMes, INI_KEY_SHOWMES, INI_SECTION_SETTING, srtIniPath)
+            Call SetINIValue(gblTypSetting.ShowMes, INI_KEY_SHOWMES, INI_SECTION_SETTING, strIniPath)
 
             ''ユーザー任意パスワード
             If Not String.IsNullOrEmpty(gblTypSetting.SetPassword) Then
                 ' An empty password is never written, so an existing stored key keeps its old
                 ' value.
-                Call SetINIValue(EncryptString(gblTypSetting.SetPassword, "YOUR_PASS_PHRASE"), INI_KEY_PASSWORD, INI_SECTION_SETTING, srtIniPath)
+                Call SetINIValue(EncryptString(gblTypSetting.SetPassword, "YOUR_PASS_PHRASE"), INI_KEY_PASSWORD, INI_SECTION_SETTING, strIniPath)
             End If
 
         Catch ex As Exception
@@ -165,13 +165,13 @@ Module IniFileIO
     ''' </summary>
     Public Structure T_IniFile
         ''メッセージ表示
-        Public SHowMes As Int32
+        Public ShowMes As Int32
 
         ''パスワード
         Public SetPassword As String
 
         Public Sub init()
-            Me.SHowMes = TYPE_NUM_SHOW.ShowMesOn
+            Me.ShowMes = TYPE_NUM_SHOW.ShowMesOn
             Me.SetPassword = ""
         End Sub
     End Structure

@@ -5,7 +5,7 @@ Public Class frmAlarm
 
         ' Saved at once so the opt-out persists; unchecked changes nothing.
         If chkMessage.Checked Then
-            IniFileIO.gblTypSetting.SHowMes = 0
+            IniFileIO.gblTypSetting.ShowMes = 0
             IniFileIO.WriteIniFile()
         End If
         Me.Close()

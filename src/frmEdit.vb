@@ -174,21 +174,21 @@ Public Class frmEdit
     ''' </summary>
     Private Sub PartsMstEntry()
         If NewEntry = True Then
-            Dim iWkintRow As Integer
+            Dim iRow As Integer
             frmMaster.dgvMaster.Rows.Add()
-            iWkintRow = frmMaster.dgvMaster.Rows.Count - 1
-            frmMaster.dgvMaster(0, iWkintRow).Value = pStrPartsNo
-            frmMaster.dgvMaster(1, iWkintRow).Value = pStrPartsName
-            frmMaster.dgvMaster(2, iWkintRow).Value = pStrPrice
+            iRow = frmMaster.dgvMaster.Rows.Count - 1
+            frmMaster.dgvMaster(0, iRow).Value = pStrPartsNo
+            frmMaster.dgvMaster(1, iRow).Value = pStrPartsName
+            frmMaster.dgvMaster(2, iRow).Value = pStrPrice
             If Not String.IsNullOrEmpty(pStrPicture) Then
                 ' Column 3 holds the bitmap shown in the grid and column 4 holds its path. The
                 ' path is what EditModePicture reads on the next edit.
-                frmMaster.dgvMaster(3, iWkintRow).Value = New Bitmap(pStrPicture)
+                frmMaster.dgvMaster(3, iRow).Value = New Bitmap(pStrPicture)
             Else
-                frmMaster.dgvMaster(3, iWkintRow).Value = Nothing
+                frmMaster.dgvMaster(3, iRow).Value = Nothing
             End If
             ' The path is "" when no picture was chosen.
-            frmMaster.dgvMaster(4, iWkintRow).Value = pStrPicture
+            frmMaster.dgvMaster(4, iRow).Value = pStrPicture
         Else
             frmMaster.dgvMaster.CurrentRow.Cells(0).Value = pStrPartsNo
             frmMaster.dgvMaster.CurrentRow.Cells(1).Value = pStrPartsName

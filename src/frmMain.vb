@@ -244,7 +244,7 @@ Public Class frmMain
         DispStartMain()
 
         'アラーム画面を表示
-        If gblTypSetting.SHowMes <> 0 Then
+        If gblTypSetting.ShowMes <> 0 Then
             frmAlarm.ShowDialog()
         End If
 

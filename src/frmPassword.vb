@@ -14,7 +14,7 @@ Public Class frmPassword
     ''' 表示：通常
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub Disp_Nomal()
+    Private Sub Disp_Normal()
         '表示モード
         Me.DispMode = 0
 
@@ -119,7 +119,7 @@ Public Class frmPassword
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function PWCheck_Nomal() As Boolean
+    Private Function PWCheck_Normal() As Boolean
         ' Blank input is rejected before comparing. Since init leaves SetPassword as "", normal
         ' entry cannot succeed until a password has been registered.
         If String.IsNullOrEmpty(Me.txtPassword.Text) Then
@@ -171,7 +171,7 @@ Public Class frmPassword
             'INIファイルに書み込み
             gblTypSetting.SetPassword = Me.txtNewPassword.Text
             ' SetPassword is changed in memory first because WriteIniFile writes every setting
-            ' from gblTypSetting, including SHowMes.
+            ' from gblTypSetting, including ShowMes.
             IniFileIO.WriteIniFile()
             Return True
         Else
@@ -234,7 +234,7 @@ Public Class frmPassword
 
             Case Else
                 '通常用表示
-                Disp_Nomal()
+                Disp_Normal()
         End Select
     End Sub
 
@@ -278,7 +278,7 @@ Public Class frmPassword
                 End If
 
             Case Else
-                If PWCheck_Nomal() Then
+                If PWCheck_Normal() Then
                     '通常用表示
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                     Me.Close()

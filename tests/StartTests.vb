@@ -31,15 +31,15 @@ Public Class StartTests
         gblAppIniPath = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & Path.DirectorySeparatorChar
         Directory.CreateDirectory(gblAppIniPath)
         Assert.True(ReadIniFile())
-        Assert.Equal(1, gblTypSetting.SHowMes)
+        Assert.Equal(1, gblTypSetting.ShowMes)
         Assert.Equal("", gblTypSetting.SetPassword)
 
-        gblTypSetting.SHowMes = 0
+        gblTypSetting.ShowMes = 0
         gblTypSetting.SetPassword = "secret7"
         Assert.True(WriteIniFile())
         gblTypSetting.init()
         Assert.True(ReadIniFile())
-        Assert.Equal(0, gblTypSetting.SHowMes)
+        Assert.Equal(0, gblTypSetting.ShowMes)
         Assert.Equal("secret7", gblTypSetting.SetPassword)
         Dim ini = File.ReadAllText(gblAppIniPath & INIFILE_NAME)
         Assert.Contains("SHOWMES=0", ini)
