@@ -34,10 +34,10 @@ Public Class frmMain
         gLngPayment = 0
 
         ' The amount is padded to 15 characters so that it lines up on the right of each line.
-        Dim strBuf As String = ("\" + gLngSubTotal.ToString).PadLeft(15)
+        Dim strBuf As String = ("\" + gLngSubTotal.ToString).PadLeft(DISP_PADCHARS)
         lblLine1.TextAlign = ContentAlignment.BottomRight
         lblLine1.Text = "ごうけい" + strBuf
-        lblLine2.Text = "おあずかり" + "\0".PadLeft(15)
+        lblLine2.Text = "おあずかり" + "\0".PadLeft(DISP_PADCHARS)
         lblLine3.Text = ""
         lblMessage.Text = "すうじキーであずかったきんがくをいれてね。" & _
                             "[けってい]ボタンをおすと、おつりがひょうじされるよ。" & Environment.NewLine & _
@@ -58,14 +58,14 @@ Public Class frmMain
 
     Private Sub DispChange()
         PlayMode = ePlayMode.CHANGE
-        Dim strBuf As String = ("\" + gLngSubTotal.ToString).PadLeft(15)
+        Dim strBuf As String = ("\" + gLngSubTotal.ToString).PadLeft(DISP_PADCHARS)
         lblLine1.TextAlign = ContentAlignment.BottomRight
         lblLine1.Text = "ごうけい" + strBuf
-        lblLine2.Text = "おあずかり" + ("\" + gLngPayment.ToString).PadLeft(15)
+        lblLine2.Text = "おあずかり" + ("\" + gLngPayment.ToString).PadLeft(DISP_PADCHARS)
         ' Change is payment minus total, for example 1000 - 850 = 150. DispPayEntry only calls
         ' this when the result is not negative.
         Dim lngChange As Long = gLngPayment - gLngSubTotal
-        strBuf = ("\" + lngChange.ToString).PadLeft(15)
+        strBuf = ("\" + lngChange.ToString).PadLeft(DISP_PADCHARS)
         lblLine3.Text = "おつり" + strBuf
         lblMessage.Text = "[けってい]ボタンをおすと、さいしょにもどるよ。"
 
@@ -137,7 +137,7 @@ Public Class frmMain
             ' Pressing Enter with nothing typed and no items shows message 1. With items, it moves
             ' on to payment.
             If gLngSubTotal <= 0 Then
-                frmMessage.DispMessage = 1
+                frmMessage.DispMessage = MSG_NOINPUT
                 frmMessage.ShowDialog()
             Else
                 DispTotal()
@@ -171,7 +171,7 @@ Public Class frmMain
                     Else
                         '小計（合計）が値引き額を上回っていること
                         'と注意書きのメッセージを表示
-                        frmMessage.DispMessage = 3
+                        frmMessage.DispMessage = MSG_CANNOTUSE
                         frmMessage.ShowDialog()
                     End If
                 ElseIf strBuf.Substring(7, 1) = "2" Then
@@ -187,13 +187,13 @@ Public Class frmMain
                         Else
                             '小計（合計）が値引き額を上回っていること
                             'と注意書きのメッセージを表示
-                            frmMessage.DispMessage = 3
+                            frmMessage.DispMessage = MSG_CANNOTUSE
                             frmMessage.ShowDialog()
                         End If
                     Else
                         '小計（合計）が値引き額を上回っていること
                         'と注意書きのメッセージを表示
-                        frmMessage.DispMessage = 3
+                        frmMessage.DispMessage = MSG_CANNOTUSE
                         frmMessage.ShowDialog()
                     End If
                 End If
@@ -207,14 +207,14 @@ Public Class frmMain
                 gLngPayment = CLng(strBuf)
                 lngChange = gLngPayment - gLngSubTotal
                 If lngChange < 0 Then
-                    frmMessage.DispMessage = 2
+                    frmMessage.DispMessage = MSG_SHORTAGE
                     frmMessage.ShowDialog()
                 Else
                     DispChange()
                 End If
             End If
         Else
-            frmMessage.DispMessage = 2
+            frmMessage.DispMessage = MSG_SHORTAGE
             frmMessage.ShowDialog()
         End If
 
@@ -251,7 +251,7 @@ Public Class frmMain
         ' With no password set, the user must set one first. Cancelling ends the program at once.
         If String.IsNullOrEmpty(gblTypSetting.SetPassword) Then
             'パスワード画面を表示
-            frmPassword.DispMode = 2
+            frmPassword.DispMode = PW_NEWENT
             '中止をクリックされた場合はプログラムを終了
             If frmPassword.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                 End
@@ -266,7 +266,7 @@ Public Class frmMain
 
     Private Sub btnSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetting.Click
         'パスワード画面を表示
-        frmPassword.DispMode = 0
+        frmPassword.DispMode = PW_INPUT
         If frmPassword.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'コマ登録画面を表示
             frmMaster.ShowDialog()
@@ -358,9 +358,9 @@ Public Class frmMain
                 lblLine3.Text = txtEnter.Text
             Case ePlayMode.PAYMENT
                 If String.IsNullOrEmpty(txtEnter.Text) Then
-                    lblLine2.Text = "おあずかり" + "\0".PadLeft(15)
+                    lblLine2.Text = "おあずかり" + "\0".PadLeft(DISP_PADCHARS)
                 Else
-                    lblLine2.Text = "おあずかり" + ("\" + txtEnter.Text).PadLeft(15)
+                    lblLine2.Text = "おあずかり" + ("\" + txtEnter.Text).PadLeft(DISP_PADCHARS)
                 End If
         End Select
     End Sub

@@ -20,13 +20,13 @@ Public Class frmMessage
         lblFurigana02.Visible = False
         lblFurigana03.Visible = False
         Select Case DispMessage
-            Case 1
+            Case MSG_NOINPUT
                 lblMessage.Text = "まだなにも買ってないよ"
                 lblFurigana02.Visible = True
-            Case 2
+            Case MSG_SHORTAGE
                 lblMessage.Text = "お金がたりないよ"
                 lblFurigana01.Visible = True
-            Case 3
+            Case MSG_CANNOTUSE
                 lblMessage.Text = "割引できないよ"
                 lblFurigana03.Visible = True
 

@@ -16,7 +16,7 @@ Public Class frmPassword
     ''' <remarks></remarks>
     Private Sub Disp_Normal()
         '表示モード
-        Me.DispMode = 0
+        Me.DispMode = PW_INPUT
 
         'メッセージ
         Me.lblMessage01.Text = "パスワードを入力してください。"
@@ -52,7 +52,7 @@ Public Class frmPassword
     ''' <remarks></remarks>
     Private Sub Disp_Change()
         '表示モード
-        Me.DispMode = 1
+        Me.DispMode = PW_CHANGE
 
         'メッセージ
         Me.lblMessage01.Text = "パスワードを変更します。"
@@ -86,7 +86,7 @@ Public Class frmPassword
     ''' <remarks></remarks>
     Private Sub Disp_NewEnt()
         '表示モード
-        Me.DispMode = 2
+        Me.DispMode = PW_NEWENT
 
         'メッセージ
         Me.lblMessage01.Text = "お子様が設定操作を行わないよう" & Environment.NewLine & _
@@ -224,11 +224,11 @@ Public Class frmPassword
         ' DispMode must be set before the form loads. Any value other than 1 or 2, including the
         ' default 0, gives the normal entry layout.
         Select Case DispMode
-            Case 1
+            Case PW_CHANGE
                 'パスワード変更用表示
                 Disp_Change()
 
-            Case 2
+            Case PW_NEWENT
                 '新規登録用表示
                 Disp_NewEnt()
 
@@ -259,7 +259,7 @@ Public Class frmPassword
         ' btnChange can switch DispMode to 1 after loading, so this runs the check for whichever
         ' layout is currently shown.
         Select Case DispMode
-            Case 1
+            Case PW_CHANGE
                 ' A failed check has already shown its own message, so the form stays open for
                 ' another try.
                 If PWCheck_Change() Then
@@ -270,7 +270,7 @@ Public Class frmPassword
                     Me.Close()
                 End If
 
-            Case 2
+            Case PW_NEWENT
                 If PWCheck_NewEnt() Then
                     '新規登録用表示
                     Me.DialogResult = Windows.Forms.DialogResult.OK
