@@ -46,7 +46,7 @@ Module ComFunc
                     intInpChar = CShort(MyTextBox.SelectionStart)
                     MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                     If intInpChar > 0 Then
-                        MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                        MyTextBox.SelectionStart = intInpChar - 1
                     End If
                     Exit For
                 End If
@@ -59,7 +59,7 @@ Module ComFunc
                         intInpChar = CShort(MyTextBox.SelectionStart)
                         MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                         If intInpChar > 0 Then
-                            MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                            MyTextBox.SelectionStart = intInpChar - 1
                         End If
                         Exit For
                     Else
@@ -70,7 +70,7 @@ Module ComFunc
                             intInpChar = CShort(MyTextBox.SelectionStart)
                             MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                             If intInpChar > 0 Then
-                                MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                                MyTextBox.SelectionStart = intInpChar - 1
                             End If
                             Exit For
                         End If
@@ -86,7 +86,7 @@ Module ComFunc
                         intInpChar = CShort(MyTextBox.SelectionStart)
                         MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                         If intInpChar > 0 Then
-                            MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                            MyTextBox.SelectionStart = intInpChar - 1
                         End If
                         Exit For
                     End If
@@ -96,7 +96,7 @@ Module ComFunc
                             intInpChar = CShort(MyTextBox.SelectionStart)
                             MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                             If intInpChar > 0 Then
-                                MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                                MyTextBox.SelectionStart = intInpChar - 1
                             End If
                             Exit For
                         End If
@@ -130,7 +130,7 @@ Module ComFunc
                 intInpChar = CShort(MyTextBox.SelectionStart)
                 MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                 If intInpChar > 0 Then
-                    MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                    MyTextBox.SelectionStart = intInpChar - 1
                 End If
                 Exit For
             End If
@@ -156,7 +156,7 @@ Module ComFunc
                     intInpChar = CShort(MyTextBox.SelectionStart)
                     MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                     If intInpChar > 0 Then
-                        MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                        MyTextBox.SelectionStart = intInpChar - 1
                     End If
                     Exit For
                 End If
@@ -166,7 +166,7 @@ Module ComFunc
                     intInpChar = CShort(MyTextBox.SelectionStart)
                     MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                     If intInpChar > 0 Then
-                        MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                        MyTextBox.SelectionStart = intInpChar - 1
                     End If
                     Exit For
                 End If
@@ -176,7 +176,7 @@ Module ComFunc
                     intInpChar = CShort(MyTextBox.SelectionStart)
                     MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                     If intInpChar > 0 Then
-                        MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                        MyTextBox.SelectionStart = intInpChar - 1
                     End If
                     Exit For
                 End If
@@ -196,7 +196,7 @@ Module ComFunc
                 intInpChar = CShort(MyTextBox.SelectionStart)
                 MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                 If intInpChar > 0 Then
-                    MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                    MyTextBox.SelectionStart = intInpChar - 1
                 End If
                 Exit For
             End If
@@ -209,7 +209,6 @@ Module ComFunc
 
         Dim bolRet As Boolean = False
         Dim bolMode As Boolean
-        Dim intFlgCnt As Short = 0
         Dim intInpChar As Short
         Dim i As Integer
 
@@ -233,7 +232,7 @@ Module ComFunc
                 intInpChar = CShort(MyTextBox.SelectionStart)
                 MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                 If intInpChar > 0 Then
-                    MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                    MyTextBox.SelectionStart = intInpChar - 1
                 End If
                 Exit For
             End If
@@ -268,7 +267,7 @@ Module ComFunc
                 intInpChar = CShort(MyTextBox.SelectionStart)
                 MyTextBox.Text = Mid(MyTextBox.Text, 1, i - 1) + Mid(MyTextBox.Text, i + 1, Len(MyTextBox.Text) - i)
                 If intInpChar > 0 Then
-                    MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                    MyTextBox.SelectionStart = intInpChar - 1
                 End If
                 Exit For
             End If
@@ -281,7 +280,7 @@ Module ComFunc
 
         Dim i As Integer
         Dim intInpChar As Short
-        Dim charMax As Integer
+        Dim intCharCode As Integer
         Dim textLen As Integer
         Dim sStr As String
         Dim lngModLen As Integer
@@ -303,8 +302,8 @@ Module ComFunc
 
         For i = 1 To Len(MyTextBox.Text)
 
-            charMax = Asc(Mid(MyTextBox.Text, i, 1))
-            If charMax >= 0 And charMax <= &HFF Then
+            intCharCode = Asc(Mid(MyTextBox.Text, i, 1))
+            If intCharCode >= 0 And intCharCode <= &HFF Then
                 lngModLen = lngModLen + 1
                 If lngModLen > lngLen Then
                     Exit For
@@ -326,7 +325,7 @@ Module ComFunc
             intInpChar = CShort(MyTextBox.SelectionStart)
             MyTextBox.Text = sStr
             If intInpChar > 0 Then
-                MyTextBox.SelectionStart = CShort(intInpChar - 1)
+                MyTextBox.SelectionStart = intInpChar - 1
             End If
         End If
 
@@ -388,16 +387,14 @@ Module ComFunc
     Public Function IsFileString(ByVal strText As String, ByVal bolFolder As Boolean) As Boolean
 
         Dim i As Integer
-        Dim intInpChar As Integer
         Dim f As String
-        Dim f2 As String
         Dim bolRes As Boolean
 
         bolRes = False 'False:不適切な文字が出てこない場合
         For i = 0 To strText.Length - 1
             f = strText.Substring(i, 1)
             Select Case f
-                Case "/", "*", "?", """", "<", ">", "|", "<", ">"
+                Case "/", "*", "?", """", "<", ">", "|"
                     bolRes = True 'True:不適切な文字が出てきた場合ループから抜ける
                     Exit For
                 Case ":"
@@ -425,9 +422,7 @@ Module ComFunc
     Public Sub TextBoxInputCheck(ByRef txtTextBox As TextBox, ByRef intCond As Short, Optional ByRef bolDateTime As Boolean = False)
 
         Dim intTextBoxLen As Short
-        Dim intTextBoxLoop As Short
         Dim i As Short
-        Dim bolComma, bolMark, bolDigit As Boolean
 
         intTextBoxLen = CShort(Len(txtTextBox.Text) \ COND_TIME + 1)
 

@@ -150,7 +150,7 @@ Module ComModule
     Public Sub RemakeMaster()
         Dim objWriter As IO.StreamWriter = Nothing
 
-        CopyDirectory(My.Application.Info.DirectoryPath.ToString & "\Picture", IniFileIO.gblAppIniPath & "\Picture")
+        CopyDirectory(My.Application.Info.DirectoryPath & "\Picture", IniFileIO.gblAppIniPath & "\Picture")
         Dim strAllFilePath As String = IniFileIO.gblAppIniPath & MSTFILE_NAME
         If IO.File.Exists(strAllFilePath) Then
             Dim objReader As FileIO.TextFieldParser

@@ -74,7 +74,7 @@ Module IniFileIO
         strRet = NullTrim(strWork, True)
 
         ' A key that is missing, or present but empty, both yield strDefault.
-        If strRet = String.Empty Or strRet = "" Then strRet = strDefault
+        If strRet = String.Empty Then strRet = strDefault
 
         Return strRet
 

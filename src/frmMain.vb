@@ -233,7 +233,7 @@ Public Class frmMain
         If Directory.Exists(gblAppIniPath) = False Then
             Directory.CreateDirectory(gblAppIniPath)
             '初期状態のデータベースをコピー
-            File.Copy(My.Application.Info.DirectoryPath.ToString & "\KidsRegister.txt", gblAppIniPath & "KidsRegister.txt")
+            File.Copy(My.Application.Info.DirectoryPath & "\KidsRegister.txt", gblAppIniPath & "KidsRegister.txt")
             RemakeMaster()
         End If
 
